@@ -154,6 +154,30 @@ Public Class ConvertbinxTests
     End Sub
 
     <Fact>
+    Public Sub About_OpensWithItsTextAndIcon()
+        Dim main = ShowMain()
+
+        main.AboutToolStripMenuItem.PerformClick()
+
+        Dim about = Application.OpenForms.OfType(Of gioithieuf2)().Single()
+        Assert.Contains("Version : 1.3", about.Label2.Text)
+        Assert.NotNull(about.Icon)
+        about.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Code_OpensThePageThatStandsBesideTheProgram()
+        Dim main = ShowMain()
+
+        main.CodeToolStripMenuItem.PerformClick()
+
+        Dim code = Application.OpenForms.OfType(Of pdlcode)().Single()
+        Assert.True(code.Visible)
+        Assert.True(File.Exists(Path.Combine(Path.GetDirectoryName(New Uri(GetType(pdlcode).Assembly.CodeBase).LocalPath), "code.htm")))
+        code.Close()
+    End Sub
+
+    <Fact>
     Public Sub Quit_ClosesTheMainWindow()
         Dim main = ShowMain()
 
