@@ -7,6 +7,7 @@ Public Class ConvertbinxTests
 
     Private ReadOnly startDir As String = Environment.CurrentDirectory
     Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+    Private ReadOnly timers As New List(Of Timer)
     Private ReadOnly helperTools As String() = {"cecho.exe", "SkyBinTool.exe", "SkyUpdate.ocx", "SkyWrapper.dll", "PDL_OS.exe"}
 
     Public Sub New()
@@ -15,6 +16,7 @@ Public Class ConvertbinxTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        timers.ForEach(Sub(t) t.Dispose())
         Binxtopdl13.My.Forms.convertbinx = Nothing
         Environment.CurrentDirectory = startDir
         Directory.Delete(dir, True)
@@ -28,9 +30,10 @@ Public Class ConvertbinxTests
 
     ' Closes the next modal window (message box or dialog) once it is open, after handing it to act; what it
     ' closed is added to the list that is returned.
-    Private Shared Function WhenModalOpens(Optional act As Action(Of Form) = Nothing) As List(Of Form)
+    Private Function WhenModalOpens(Optional act As Action(Of Form) = Nothing) As List(Of Form)
         Dim seen As New List(Of Form)
         Dim timer As New Timer With {.Interval = 200}
+        timers.Add(timer)
         AddHandler timer.Tick,
             Sub()
                 Dim modal As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
@@ -96,6 +99,7 @@ Public Class ConvertbinxTests
         Dim main = ShowMain()
         Dim binx = Path.Combine(dir, "fw1.binx")
         File.WriteAllText(binx, "binx")
+        main.selectbinx.InitialDirectory = dir
         WhenModalOpens(Sub(dialog)
                            dialog.Controls.OfType(Of ComboBox)().Single(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = binx
                            dialog.Controls.OfType(Of Button)().Single(Function(b) b.Text = "Open").PerformClick()
