@@ -4,27 +4,27 @@ Imports System.IO
 Public Class convertbinx
 
     ''' <summary>
-    ''' Helper tools are unpacked into the current working directory, and only when missing, so an
-    ''' existing file with the same name is kept as is.
+    ''' Helper tools are unpacked into the current working directory when missing or when they differ
+    ''' from the program's own copy, so only a file that matches it is kept as is.
     ''' </summary>
     Private Sub convertbinx_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If File.Exists("cecho.exe") = False Then
+        If File.Exists("cecho.exe") = False OrElse Not File.ReadAllBytes("cecho.exe").SequenceEqual(My.Resources.cecho) Then
             System.IO.File.WriteAllBytes("cecho.exe", My.Resources.cecho)
         End If
 
-        If File.Exists("SkyBinTool.exe") = False Then
+        If File.Exists("SkyBinTool.exe") = False OrElse Not File.ReadAllBytes("SkyBinTool.exe").SequenceEqual(My.Resources.SkyBinTool) Then
             System.IO.File.WriteAllBytes("SkyBinTool.exe", My.Resources.SkyBinTool)
 
         End If
-        If File.Exists("SkyUpdate.ocx") = False Then
+        If File.Exists("SkyUpdate.ocx") = False OrElse Not File.ReadAllBytes("SkyUpdate.ocx").SequenceEqual(My.Resources.SkyUpdate) Then
             System.IO.File.WriteAllBytes("SkyUpdate.ocx", My.Resources.SkyUpdate)
 
         End If
-        If File.Exists("SkyWrapper.dll") = False Then
+        If File.Exists("SkyWrapper.dll") = False OrElse Not File.ReadAllBytes("SkyWrapper.dll").SequenceEqual(My.Resources.SkyWrapper) Then
             System.IO.File.WriteAllBytes("SkyWrapper.dll", My.Resources.SkyWrapper)
 
         End If
-        If File.Exists("PDL_OS.exe") = False Then
+        If File.Exists("PDL_OS.exe") = False OrElse Not File.ReadAllBytes("PDL_OS.exe").SequenceEqual(My.Resources.PDL_OS) Then
             System.IO.File.WriteAllBytes("PDL_OS.exe", My.Resources.PDL_OS)
 
         End If

@@ -8,7 +8,6 @@ Public Class ConvertbinxTests
     Private ReadOnly startDir As String = Environment.CurrentDirectory
     Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
     Private ReadOnly timers As New List(Of Timer)
-    Private ReadOnly helperTools As String() = {"cecho.exe", "SkyBinTool.exe", "SkyUpdate.ocx", "SkyWrapper.dll", "PDL_OS.exe"}
 
     Public Sub New()
         Directory.CreateDirectory(dir)
@@ -82,16 +81,16 @@ Public Class ConvertbinxTests
     End Sub
 
     <Fact>
-    Public Sub Start_KeepsAHelperToolThatIsAlreadyThere()
-        For Each tool In helperTools
-            File.WriteAllText(tool, "kept")
-        Next
+    Public Sub Start_KeepsAHelperToolThatMatchesItsResourceAndReplacesOneThatDiffers()
+        File.WriteAllBytes("PDL_OS.exe", Binxtopdl13.My.Resources.PDL_OS)
+        Dim written = New DateTime(2001, 1, 1)
+        File.SetLastWriteTime("PDL_OS.exe", written)
+        File.WriteAllText("SkyBinTool.exe", "planted")
 
         ShowMain()
 
-        For Each tool In helperTools
-            Assert.Equal("kept", File.ReadAllText(tool))
-        Next
+        Assert.Equal(written, File.GetLastWriteTime("PDL_OS.exe"))
+        Assert.Equal(Binxtopdl13.My.Resources.SkyBinTool, File.ReadAllBytes("SkyBinTool.exe"))
     End Sub
 
     <Fact>
