@@ -85,9 +85,15 @@ Public Class convertbinx
         proc.Start()
         ' The rename must wait until the converter has exited.
         proc.WaitForExit()
+        proc.Dispose()
         ' Neither name has a folder, so both resolve against the current working directory.
-        ' RenameFile throws if the .bin file is absent or the .pdl name already exists.
-        My.Computer.FileSystem.RenameFile(sbin, spdl)
+        ' RenameFile throws if the .bin file is absent or the .pdl name already exists; that error is shown instead.
+        Try
+            My.Computer.FileSystem.RenameFile(sbin, spdl)
+        Catch ex As IOException
+            MsgBox(ex.Message)
+            Return
+        End Try
         MsgBox(" Hoan tat")
     End Sub
 

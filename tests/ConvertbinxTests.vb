@@ -126,12 +126,22 @@ Public Class ConvertbinxTests
     End Sub
 
     <Fact>
-    Public Sub Convert_WithAnEmptyPathEndsInRenameFilesExceptionAndNoPdl()
+    Public Sub Convert_ReportsTheErrorWhenThePdlIsAlreadyThereOrThePathIsEmpty()
         Dim main = ShowMain()
-        main.choosebinx.Text = ""
+        File.WriteAllBytes("fw1.binx", {1})
+        File.WriteAllBytes("fw1.pdl", {9})
+        main.choosebinx.Text = Path.Combine(dir, "fw1.binx")
+        Dim twice = WhenModalOpens()
 
-        Assert.Throws(Of FileNotFoundException)(Sub() main.convert.PerformClick())
-        Assert.Empty(Directory.GetFiles(dir, "*.pdl"))
+        main.convert.PerformClick()
+        main.choosebinx.Text = ""
+        Dim empty = WhenModalOpens()
+        main.convert.PerformClick()
+
+        Assert.Equal(New Byte() {9}, File.ReadAllBytes("fw1.pdl"))
+        Assert.Contains("fw1.pdl", MessageText(twice.Single()))
+        Assert.Contains(".bin", MessageText(empty.Single()))
+        Assert.Equal({"fw1.pdl"}, Directory.GetFiles(dir, "*.pdl").Select(AddressOf Path.GetFileName))
     End Sub
 
     <Fact>
