@@ -42,7 +42,7 @@ Public Class convertbinx
         End Set
     End Property
 
-    Private Sub convert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles choosebinxbtn.Click
+    Private Sub choosebinxbtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles choosebinxbtn.Click
         selectbinx.Filter = "BINX File | *.binx"
 
 
@@ -54,7 +54,7 @@ Public Class convertbinx
 
 
 
-    Private Sub convert_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles convert.Click
+    Private Sub convert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles convert.Click
         Dim proc As Process
 
         Dim pinfo As ProcessStartInfo
