@@ -59,7 +59,6 @@ Public Class convertbinx
 
         Dim pinfo As ProcessStartInfo
 
-        Dim app As String = Application.ExecutablePath
         Dim fbinx As String = choosebinx.Text
         Dim sfileext As String
         Dim lastslash As Integer
@@ -75,8 +74,6 @@ Public Class convertbinx
         ' Quoting keeps a path containing spaces as a single argument.
         Dim sfqbinx As String = ControlChars.Quote & fbinx & ControlChars.Quote
 
-
-        Dim command As String = "SkyBinTool.exe"
 
         proc = New Process()
         pinfo = New ProcessStartInfo("SkyBinTool.exe", sfqbinx & " " & ControlChars.Quote & sbin & ControlChars.Quote)
